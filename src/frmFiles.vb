@@ -18,7 +18,7 @@ Public Class frmFiles
         Dim szFile As String
         szFile = CStr(lstFiles2.SelectedItem)
 
-        System.Diagnostics.Process.Start("notepad.exe", Application.StartupPath & "\" & szFile & ".txt")
+        System.Diagnostics.Process.Start("notepad.exe", """" & Application.StartupPath & System.IO.Path.DirectorySeparatorChar & szFile & ".txt" & """")
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click

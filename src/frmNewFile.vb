@@ -74,7 +74,7 @@ NextLoop:
             FileClose(files)
 
             ' If Notepad fails to start, the error message shows although the file already exists.
-            System.Diagnostics.Process.Start("notepad.exe", Application.StartupPath & "\" & sNewFile & ".txt")
+            System.Diagnostics.Process.Start("notepad.exe", """" & Application.StartupPath & Path.DirectorySeparatorChar & sNewFile & ".txt" & """")
         Catch
             MsgBox("Error creating file.", 0, "Error")
         End Try

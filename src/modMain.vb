@@ -182,13 +182,13 @@ Module modMain
     End Sub
 
     ''' <summary>
-    ''' Returns the text after the last backslash, or the whole string if there is none. A trailing
-    ''' backslash gives an empty string.
+    ''' Returns the text after the last path separator of this machine (a backslash on Windows), or
+    ''' the whole string if there is none. A trailing separator gives an empty string.
     ''' </summary>
     Public Function StripFileName(ByVal x As String) As String
         Dim i As Integer
         For i = Len(x) To 1 Step -1
-            If Mid(x, i, 1) = "\" Then Return Mid(x, i + 1)
+            If Mid(x, i, 1) = System.IO.Path.DirectorySeparatorChar Then Return Mid(x, i + 1)
         Next
         Return x
     End Function

@@ -35,4 +35,32 @@ Public Class WindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FilesMenuChecksTheSelectedFileAndUnlicensedKeepsIt()
+        FreshStart()
+        File.WriteAllText(Path.Combine(Folder, "Vowel Dumps.txt"), "EUOI")
+        Using w As New frmWindow
+            w.Show()
+            Raise(w.ContextMenu1, "OnPopup", EventArgs.Empty)
+            Dim items = w.mnuFiles.MenuItems.Cast(Of MenuItem).Skip(2).ToList()
+            Assert.True(items.Single(Function(m) m.Text = "2-Letter Words").Checked)
+            Dim other = items.Single(Function(m) m.Text = "Vowel Dumps")
+            Assert.False(other.Checked)
+
+            gDataArray = New ArrayList({"M:before"})
+            Dim said = Answering(Sub() other.PerformClick(), Press("OK"))
+
+            Assert.Equal({"The unlicensed version will only display file '2-Letter Words'."}, said)
+            Assert.Equal("2-Letter Words", GetSetting(REGAPP, REGSECTION, "selectedfiles"))
+            Assert.Equal("AA", w.lblText.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StripFileNameCutsAtThisMachinesLastSeparator()
+        Assert.Equal("2-Letter Words.txt", StripFileName("/opt/app\/2-Letter Words.txt"))
+        Assert.Equal(If(Path.DirectorySeparatorChar = "\"c, "words.txt", "C:\app\words.txt"), StripFileName("C:\app\words.txt"))
+        Assert.Equal("", StripFileName("/opt/app/"))
+    End Sub
+
 End Class
