@@ -1,6 +1,11 @@
 Option Explicit On 
 Public Class frmFiles
 
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         Dim f As New frmNewFile
         f.ShowDialog()

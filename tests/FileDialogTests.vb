@@ -31,4 +31,69 @@ Public Class FileDialogTests
         Assert.Equal("ZA", File.ReadAllText(Path.Combine(Folder, "Kept List.txt")))
     End Sub
 
+    ' Opens Manage Files from the window's menu; answer works the dialog, further answers the
+    ' boxes it opens.
+    Private Function ManageFiles(ByVal answer As Action(Of frmFiles), ByVal ParamArray more() As Action(Of Form)) As List(Of String)
+        Using w As New frmWindow
+            w.Show()
+            Return Answering(Sub() w.mnuManageFiles.PerformClick(),
+                             {CType(Sub(f) answer(CType(f, frmFiles)), Action(Of Form))}.Concat(more).ToArray())
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ManageFilesListsWordFilesAndUnlicensedSavesOnlyTheAllowedOne()
+        FreshStart()
+        File.WriteAllText(Path.Combine(Folder, "Vowel Dumps.txt"), "EUOI")
+        gDataArray = New ArrayList({"M:before"})
+        Dim listed As String() = Nothing, checkedFiles As String() = Nothing
+
+        Dim said = ManageFiles(Sub(f)
+                                   listed = f.lstFiles2.Items.Cast(Of String).ToArray()
+                                   checkedFiles = f.lstFiles2.CheckedItems.Cast(Of String).ToArray()
+                                   f.lstFiles2.SetItemChecked(f.lstFiles2.Items.IndexOf("Vowel Dumps"), True)
+                                   f.btnSelect.PerformClick()
+                               End Sub, Press("OK"))
+
+        Assert.Equal({"Manage Files", "The unlicensed version will only display file '2-Letter Words'."}, said)
+        Assert.Contains("2-Letter Words", listed)
+        Assert.Contains("Vowel Dumps", listed)
+        Assert.Equal({"2-Letter Words"}, checkedFiles)
+        Assert.Equal("2-Letter Words", GetSetting(REGAPP, REGSECTION, "selectedfiles"))
+        Assert.Equal("0:AA", gDataArray(0))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAsksThenRemovesTheFileAndItsRow()
+        FreshStart()
+        File.WriteAllText(Path.Combine(Folder, "Doomed.txt"), "XU")
+        Dim rows As String() = Nothing
+
+        Dim said = ManageFiles(Sub(f)
+                                   f.lstFiles2.SelectedItem = "Doomed"
+                                   f.btnDelete.PerformClick()
+                                   rows = f.lstFiles2.Items.Cast(Of String).ToArray()
+                                   f.btnClose.PerformClick()
+                               End Sub, Press("Yes"))
+
+        Assert.Equal("Delete 'Doomed'?", said(1))
+        Assert.False(File.Exists(Path.Combine(Folder, "Doomed.txt")))
+        Assert.DoesNotContain("Doomed", rows)
+    End Sub
+
+    <Fact>
+    Public Sub EditAsksForASelectionThenHandsNotepadTheQuotedPath()
+        FreshStart()
+        Dim said As List(Of String) = Nothing
+        Dim args = NotepadGets(Sub() said = ManageFiles(Sub(f)
+                                                            f.btnEdit.PerformClick()
+                                                            f.lstFiles2.SelectedItem = "2-Letter Words"
+                                                            f.btnEdit.PerformClick()
+                                                            f.btnClose.PerformClick()
+                                                        End Sub, Press("OK")))
+
+        Assert.Equal("Select a file to edit.", said(1))
+        Assert.Equal(Path.Combine(Folder, "2-Letter Words.txt") & vbLf, args)
+    End Sub
+
 End Class
