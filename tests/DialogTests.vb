@@ -47,4 +47,50 @@ Public Class DialogTests
         Assert.Equal("", GetSetting(REGAPP, REGSECTION, "license", ""))
     End Sub
 
+    ' Opens Settings from the window's menu, lets change set the dialog, then presses button.
+    Private Sub Settings(ByVal w As frmWindow, ByVal change As Action(Of frmSettings), ByVal button As String)
+        Answering(Sub() w.mnuSettings.PerformClick(),
+                  Sub(f)
+                      change(CType(f, frmSettings))
+                      Press(button)(f)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsOkSavesAndTheWindowTakesThemWhileCancelKeepsThem()
+        FreshStart()
+        Using w As New frmWindow
+            w.Show()
+            Settings(w, Sub(f)
+                            f.numTime.Value = 7
+                            f.cboOrder.SelectedItem = "Random"
+                            f.cboPos.SelectedItem = "Upper-left"
+                            f.chkTransp.Checked = True
+                            f.chkStartup.Checked = False
+                        End Sub, "OK")
+            Assert.Equal({7000, 0, 0}, {w.timerDelay.Interval, w.Top, w.Left})
+            Assert.Equal(0.65, w.Opacity, 2)
+            Assert.Equal({"7", "Random", "Upper-left", "Y"}, From key In {"seconds", "order", "screenposition", "transparent"} Select GetSetting(REGAPP, REGSECTION, key))
+
+            Settings(w, Sub(f) f.numTime.Value = 9, "Cancel")
+            Assert.Equal(7000, w.timerDelay.Interval)
+            Assert.Equal("7", GetSetting(REGAPP, REGSECTION, "seconds"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LoadOnBootWritesThenRemovesTheRunValue()
+        FreshStart()
+        Const Run = "SOFTWARE\Microsoft\Windows\CurrentVersion\Run"
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey(Run).Close()
+        Dim bootValue = Function() Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Run).GetValue("DormelixScrabbleCoach")
+        Using w As New frmWindow
+            w.Show()
+            Settings(w, Sub(f) f.chkStartup.Checked = True, "OK")
+            Assert.Equal("""" & Path.Combine(Folder, "ScrabbleCoach.exe") & """", Replace(bootValue(), "\", "/"))
+            Settings(w, Sub(f) f.chkStartup.Checked = False, "OK")
+            Assert.Null(bootValue())
+        End Using
+    End Sub
+
 End Class

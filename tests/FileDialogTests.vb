@@ -96,4 +96,31 @@ Public Class FileDialogTests
         Assert.Equal(Path.Combine(Folder, "2-Letter Words.txt") & vbLf, args)
     End Sub
 
+    Private Function NewFile(ByVal name As String) As List(Of String)
+        Using f As New frmNewFile
+            f.Show()
+            f.txtFile.Text = name
+            Return Answering(Sub() f.btnOK.PerformClick(), Press("OK"))
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub NewFileKeepsAllowedCharactersCreatesItEmptyAndOpensNotepad()
+        FreshStart()
+        Dim said As List(Of String) = Nothing
+        Dim args = NotepadGets(Sub() said = NewFile("my/list?"))
+
+        Assert.Empty(said)
+        Assert.Equal(0, New FileInfo(Path.Combine(Folder, "mylist.txt")).Length)
+        Assert.Equal(Path.Combine(Folder, "mylist.txt") & vbLf, args)
+    End Sub
+
+    <Fact>
+    Public Sub NewFileRefusesAnEmptyOrExistingName()
+        FreshStart()
+        Assert.Equal({"Enter a file name."}, NewFile("??"))
+        File.WriteAllText(Path.Combine(Folder, "Taken.txt"), "")
+        Assert.Equal({"File 'Taken' already exists."}, NewFile("Taken"))
+    End Sub
+
 End Class

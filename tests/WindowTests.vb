@@ -63,4 +63,79 @@ Public Class WindowTests
         Assert.Equal("", StripFileName("/opt/app/"))
     End Sub
 
+    Private Sub Key(ByVal w As frmWindow, ByVal k As Keys)
+        Raise(w, "OnKeyDown", New KeyEventArgs(k))
+    End Sub
+
+    <Fact>
+    Public Sub PauseAndResumeByMenuAndSpace()
+        FreshStart()
+        Using w As New frmWindow
+            w.Show()
+            Dim menu As Action = Sub() w.mnuPauseResume.PerformClick()
+            Dim space As Action = Sub() Key(w, Keys.Space)
+            For Each pauseThenResume In New Action()() {New Action() {menu, space}, New Action() {space, menu}}
+                pauseThenResume(0).Invoke()
+                Assert.Equal("2-Letter Words (paused)", w.Text)
+                Assert.False(w.timerDelay.Enabled)
+                Assert.Equal("&Resume", w.mnuPauseResume.Text)
+                pauseThenResume(1).Invoke()
+                Assert.Equal("2-Letter Words", w.Text)
+                Assert.True(w.timerDelay.Enabled)
+                Assert.Equal("&Pause", w.mnuPauseResume.Text)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NextAndPreviousWrapInLinearAndHideInRandom()
+        FreshStart()
+        Using w As New frmWindow
+            w.Show()
+            giCurrentElement = 0
+            w.mnuPrevious.PerformClick()
+            Assert.Equal("ZA", w.lblText.Text)
+            Key(w, Keys.Right)
+            Assert.Equal("AA", w.lblText.Text)
+            Key(w, Keys.Up)
+            Assert.Equal("ZA", w.lblText.Text)
+            w.mnuNext.PerformClick()
+            Assert.Equal("AA", w.lblText.Text)
+
+            gsOrder = "Random"
+            Raise(w.ContextMenu1, "OnPopup", EventArgs.Empty)
+            Assert.False(w.mnuNext.Visible Or w.mnuPrevious.Visible)
+            Key(w, Keys.Down)
+            Assert.Equal(0, giCurrentElement)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HoverHintReplacesTheTitleUntilTheMouseLeaves()
+        FreshStart()
+        Using w As New frmWindow
+            w.Show()
+            Raise(w.lblText, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0))
+            Assert.Equal("Right-click for menu", w.Text)
+            Raise(w.lblText, "OnMouseLeave", EventArgs.Empty)
+            Assert.Equal("2-Letter Words", w.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClosingSavesTheSizeAndOnlyInManualThePosition()
+        For Each position In {"Lower-right", "Manual"}
+            FreshStart()
+            gsPos = position
+            Dim w As New frmWindow
+            w.Show()
+            w.Size = New Size(300, 80)
+            Dim top = w.Top
+            w.Close()
+            Assert.Equal({"300", "80", If(position = "Manual", CStr(top), "")},
+                         {GetSetting(REGAPP, REGSECTION, "width"), GetSetting(REGAPP, REGSECTION, "height"), GetSetting(REGAPP, REGSECTION, "top")})
+            Assert.False(w.NotifyIcon1.Visible)
+        Next
+    End Sub
+
 End Class
