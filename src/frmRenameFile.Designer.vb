@@ -34,7 +34,7 @@ Partial Public Class frmRenameFile
         Me.lblFile.Location = New System.Drawing.Point(8, 10)
         Me.lblFile.Name = "lblFile"
         Me.lblFile.TabIndex = 0
-        Me.lblFile.Text = "New name:"
+        Me.lblFile.Text = "File name:"
         '
         'txtFile
         '
