@@ -21,7 +21,7 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub OrderShowsPricePaymentGroupsAndRefusesAWrongCode()
+    Public Sub OrderShowsPricePaymentGroupsBenefitsAndRefusesAWrongCode()
         FreshStart()
         Dim shown As New List(Of String), openAfterWrongCode As Boolean
         Using w As New frmWindow
@@ -34,12 +34,15 @@ Public Class DialogTests
                                          choice.Checked = True
                                          shown.Add(String.Join(",", From g In {order.grpOnlineCC, order.grpOrderPayPal, order.grpMail} Where g.Visible Select g.Name))
                                      Next
+                                     order.btnBenefits.PerformClick()
                                      order.txtLicense.Text = " wrong "
                                      order.btnOK.PerformClick()
                                      openAfterWrongCode = order.Visible
                                      order.btnCancel.PerformClick()
-                                 End Sub, Press("OK"))
-            Assert.Equal({"Order License for Scrabble Coach", "Invalid license #."}, said)
+                                 End Sub, Press("OK"), Press("OK"))
+            Assert.Equal("Order License for Scrabble Coach", said(0))
+            Assert.StartsWith("Scrabble Coach will stop showing messages", said(1))
+            Assert.Equal("Invalid license #.", said(2))
         End Using
         Assert.Equal({"Click to order for $" & giSoftwareCost, "grpOrderPayPal", "grpMail", "grpOnlineCC"}, shown)
         Assert.True(openAfterWrongCode)
