@@ -46,8 +46,8 @@ Public Module Helpers
     End Sub
 
     ' Runs body; each dialog or message box that opens meanwhile is handed to the next answer,
-    ' which closes it (one beyond the answers, or whose answer fails, is closed). Returns what each one said: a message
-    ' box's message, else the dialog's title.
+    ' which closes it (one beyond the answers, or whose answer fails, is closed). Returns what
+    ' each one said: a message box's message, else the dialog's title.
     Public Function Answering(ByVal body As Action, ByVal ParamArray answers() As Action(Of Form)) As List(Of String)
         Dim said As New List(Of String), failure As Exception = Nothing
         Dim handled As New List(Of Form)(Application.OpenForms.Cast(Of Form))
