@@ -331,20 +331,16 @@ Public Class frmWindow
     End Sub
 
     Private Sub mnuNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNext.Click
-        giCurrentElement += 1
-        If giCurrentElement > (gDataArray.Count - 1) Then
-            giCurrentElement = 0
-        End If
-        ShowText(False)
+        ShowText(True)
 
     End Sub
 
     Private Sub mnuPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrevious.Click
-        giCurrentElement -= 1
+        giCurrentElement -= 2
         If giCurrentElement < 0 Then
-            giCurrentElement = (gDataArray.Count - 1)
+            giCurrentElement = (giCurrentElement + 2 * gDataArray.Count) Mod gDataArray.Count
         End If
-        ShowText(False)
+        ShowText(True)
 
     End Sub
     Private Sub frmWindow_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -353,17 +349,13 @@ Public Class frmWindow
         If gsOrder = "Linear" Then
             Select Case e.KeyCode
                 Case Keys.Left, Keys.Up
-                    giCurrentElement -= 1
+                    giCurrentElement -= 2
                     If giCurrentElement < 0 Then
-                        giCurrentElement = (gDataArray.Count - 1)
+                        giCurrentElement = (giCurrentElement + 2 * gDataArray.Count) Mod gDataArray.Count
                     End If
-                    ShowText(False)
+                    ShowText(True)
                 Case Keys.Right, Keys.Down
-                    giCurrentElement += 1
-                    If giCurrentElement > (gDataArray.Count - 1) Then
-                        giCurrentElement = 0
-                    End If
-                    ShowText(False)
+                    ShowText(True)
                 Case Keys.Space
                     If timerDelay.Enabled Then
                         Text = Text & " (paused)"

@@ -92,15 +92,19 @@ Public Class WindowTests
         FreshStart()
         Using w As New frmWindow
             w.Show()
+            Raise(w.timerDelay, "OnTick", EventArgs.Empty)
+            Dim shown As New List(Of String)
+            For Each move As Action In {Sub() w.mnuPrevious.PerformClick(), Sub() Key(w, Keys.Up), Sub() Key(w, Keys.Right),
+                                        Sub() w.mnuNext.PerformClick(), Sub() Raise(w.timerDelay, "OnTick", EventArgs.Empty)}
+                move()
+                shown.Add(w.lblText.Text)
+            Next
+            Assert.Equal({"AA", "ZA", "AA", "AB", "AD"}, shown)
+
+            gDataArray = New ArrayList({"M:only"})
             giCurrentElement = 0
-            w.mnuPrevious.PerformClick()
-            Assert.Equal("ZA", w.lblText.Text)
-            Key(w, Keys.Right)
-            Assert.Equal("AA", w.lblText.Text)
-            Key(w, Keys.Up)
-            Assert.Equal("ZA", w.lblText.Text)
-            w.mnuNext.PerformClick()
-            Assert.Equal("AA", w.lblText.Text)
+            Key(w, Keys.Left)
+            Assert.Equal("only", w.lblText.Text)
 
             gsOrder = "Random"
             Raise(w.ContextMenu1, "OnPopup", EventArgs.Empty)
