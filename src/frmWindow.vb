@@ -349,13 +349,9 @@ Public Class frmWindow
         If gsOrder = "Linear" Then
             Select Case e.KeyCode
                 Case Keys.Left, Keys.Up
-                    giCurrentElement -= 2
-                    If giCurrentElement < 0 Then
-                        giCurrentElement = (giCurrentElement + 2 * gDataArray.Count) Mod gDataArray.Count
-                    End If
-                    ShowText(True)
+                    mnuPrevious_Click(sender, e)
                 Case Keys.Right, Keys.Down
-                    ShowText(True)
+                    mnuNext_Click(sender, e)
                 Case Keys.Space
                     If timerDelay.Enabled Then
                         Text = Text & " (paused)"
