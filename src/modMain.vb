@@ -100,8 +100,10 @@ Module modMain
         ' the program stays unlicensed.
         gbLicensed = (GetSetting(REGAPP, REGSECTION, "license", "") = gsLicenseCode)
 
-        ' Val returns 0 for text that is not numeric.
+        ' Val returns 0 for text that is not numeric. The timer refuses an interval below 1, so a
+        ' value below 1 second falls back to the default.
         giSeconds = Val(GetSetting(REGAPP, REGSECTION, "seconds", giDefaultSeconds))
+        If giSeconds < 1 Then giSeconds = giDefaultSeconds
         gsOrder = GetSetting(REGAPP, REGSECTION, "order", gsDefaultOrder)
         gsPos = GetSetting(REGAPP, REGSECTION, "screenposition", gsDefaultPos)
         gsTransparent = GetSetting(REGAPP, REGSECTION, "transparent", gsDefaultTransparent)

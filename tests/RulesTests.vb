@@ -22,7 +22,7 @@ Public Class RulesTests
     End Sub
 
     <Fact>
-    Public Sub UnlicensedSettingsIgnoreTheStoredSelectionAndAWrongCode()
+    Public Sub UnlicensedSettingsIgnoreTheStoredSelectionAndAWrongCodeAndAZeroTime()
         FreshStart()
         SaveSetting(REGAPP, REGSECTION, "selectedfiles", "Two Words")
         SaveSetting(REGAPP, REGSECTION, "license", "WRONG")
@@ -31,6 +31,13 @@ Public Class RulesTests
         Assert.False(gbLicensed)
         Assert.Equal("2-Letter Words", gsSelectedFiles)
         Assert.Equal(9, giSeconds)
+
+        SaveSetting(REGAPP, REGSECTION, "seconds", "0")
+        GetAllSettings()
+        Using w As New frmWindow
+            w.Show()
+            Assert.Equal(giDefaultSeconds * 1000, w.timerDelay.Interval)
+        End Using
     End Sub
 
     <Fact>
