@@ -76,7 +76,7 @@ Public Class frmFiles
             bExists = False
             szFile = StripFileName(file)
             ' Compares the last four characters without regard to case, so "A.TXT" is listed too.
-            If LCase(Mid(szFile, Len(szFile) - 3, 4)) = ".txt" Then
+            If LCase(Strings.Right(szFile, 4)) = ".txt" Then
 
                 ' Drops ".txt" so only base names are shown. Edit, delete and rename add it back.
                 szFile = Mid(szFile, 1, Len(szFile) - 4)

@@ -436,7 +436,7 @@ Public Class frmWindow
             g = StripFileName(Files(i))
             ' This takes the last four characters, lowercased, so "words.TXT" matches and is
             ' listed as "words".
-            s = LCase(Mid(g, Len(g) - 3, 4))
+            s = LCase(Strings.Right(g, 4))
             If s = ".txt" Then
                 g = Mid(g, 1, Len(g) - 4)
                 arr.Add(g)
