@@ -191,7 +191,7 @@ Public Class frmWindow
             Handles mnuPauseResume.Click
 
         If timerDelay.Enabled Then
-            Text = Text & " (paused)"
+            Text = SavedText & " (paused)"
             SavedText = Text
             timerDelay.Enabled = False
             mnuPauseResume.Text = "&Resume"
@@ -354,7 +354,7 @@ Public Class frmWindow
                     mnuNext_Click(sender, e)
                 Case Keys.Space
                     If timerDelay.Enabled Then
-                        Text = Text & " (paused)"
+                        Text = SavedText & " (paused)"
                         SavedText = Text
                         timerDelay.Enabled = False
                         mnuPauseResume.Text = "&Resume"
