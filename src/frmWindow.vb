@@ -245,7 +245,7 @@ Public Class frmWindow
         ' almost at once.
         timerDelay.Interval = 1
         timerDelay.Enabled = True
-        ShowText(True)
+        ShowText(False)
     End Sub
     Private Sub LoadOrder()
         Dim f As New frmOrder
