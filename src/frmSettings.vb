@@ -93,24 +93,25 @@ Public Class frmSettings
         SaveSetting(REGAPP, REGSECTION, "fontsize", FontDialog1.Font.Size)
         SaveSetting(REGAPP, REGSECTION, "backgroundcolor", ColorDialog1.Color.ToArgb.ToString)
 
-        Dim OurKey As RegistryKey
+        Dim OurKey As RegistryKey = Nothing
 
         Try
             OurKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
             If chkStartup.Checked = True Then
                 ' The path is quoted so that a folder containing spaces still starts correctly.
                 OurKey.SetValue("Dormelix" & REGAPP, """" & Application.StartupPath & "\" & REGAPP & ".exe" & """")
-                OurKey.Close()
             Else
                 ' DeleteValue throws when the entry is absent, so a failure while turning startup
                 ' off is silently ignored.
                 OurKey.DeleteValue("Dormelix" & REGAPP)
-                OurKey.Close()
             End If
         Catch
             If chkStartup.Checked Then
                 MsgBox("Unable to save startup option.", , "Error")
             End If
+        Finally
+            ' The key is closed whether or not the value could be written or removed.
+            If Not OurKey Is Nothing Then OurKey.Close()
         End Try
 
         ' Refresh the globals from the values just saved, so the rest of the program uses them.
