@@ -39,9 +39,10 @@ Module modIO
                         End If
 
                     Loop
-                    FileClose(ifnum)
                 Catch ex As Exception
-
+                    MsgBox("Unable to read file '" & arFiles(i) & "'.", , "Error")
+                Finally
+                    FileClose(ifnum)
                 End Try
             End If
         Next
