@@ -353,19 +353,7 @@ Public Class frmWindow
                 Case Keys.Right, Keys.Down
                     mnuNext_Click(sender, e)
                 Case Keys.Space
-                    If timerDelay.Enabled Then
-                        Text = SavedText & " (paused)"
-                        SavedText = Text
-                        timerDelay.Enabled = False
-                        mnuPauseResume.Text = "&Resume"
-                    Else
-                        Text = Mid(Text, 1, Len(Text) - 9)
-                        SavedText = Text
-                        timerDelay.Interval = 1
-                        ShowText(False)
-                        timerDelay.Enabled = True
-                        mnuPauseResume.Text = "&Pause"
-                    End If
+                    mnuPauseResume_Click(sender, e)
             End Select
 
         End If
