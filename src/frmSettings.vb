@@ -47,25 +47,25 @@ Public Class frmSettings
 
         ' The font and colour dialogs hold the current choices until OK saves them.
         FontDialog1.Color = Color.FromArgb(giFontColor)
-        Dim gffam As New FontFamily(gsFontFamily)
-        ' FontStyle is a set of flags (Bold 1, Italic 2, Underline 4, Strikeout 8), so adding each
-        ' one once combines them; bold plus underline gives 5.
-        fs = 0
+        Dim ff As New FontFamily(gsFontFamily)
+        ' FontStyle is a set of flags, so adding each one once combines them; bold plus underline
+        ' gives both.
+        fs = FontStyle.Regular
 
         If gsFontBold = "Y" Then
-            fs = fs + 1
+            fs = fs + FontStyle.Bold
         End If
         If gsFontItalic = "Y" Then
-            fs = fs + 2
+            fs = fs + FontStyle.Italic
         End If
         If gsFontStrikeout = "Y" Then
-            fs = fs + 8
+            fs = fs + FontStyle.Strikeout
         End If
         If gsFontUnderline = "Y" Then
-            fs = fs + 4
+            fs = fs + FontStyle.Underline
         End If
 
-        f = New Font(gffam, giFontSize, fs, GraphicsUnit.Point)
+        f = New Font(ff, giFontSize, fs, GraphicsUnit.Point)
         FontDialog1.Font = f
 
         ColorDialog1.Color = Color.FromArgb(giBackgroundColor)
