@@ -166,11 +166,8 @@ Module modMain
         Dim ff As FontFamily
         ff = New FontFamily(gsFontFamily)
 
-        Dim fs As FontStyle
-        ' A new FontStyle is Regular, which is 0. Each flag is added at most once, so adding acts
-        ' like Or.
-        Dim fsx As New FontStyle
-        fs = fsx
+        ' Each flag is added at most once, so adding acts like Or.
+        Dim fs As FontStyle = FontStyle.Regular
         If gsFontBold = "Y" Then fs = fs + FontStyle.Bold
         If gsFontItalic = "Y" Then fs = fs + FontStyle.Italic
         If gsFontStrikeout = "Y" Then fs = fs + FontStyle.Strikeout
@@ -196,7 +193,3 @@ Module modMain
     End Function
 
 End Module
-Public Class modTodo
-
-
-End Class
