@@ -19,15 +19,15 @@ Partial Public Class frmNewFile
         Dim sFile As String
         Dim sNewFile As String
         Dim iLen As Integer
-        Dim iTempLen As Integer
+        Dim iPos As Integer
 
         sFile = Me.txtFile.Text.Trim
 
         iLen = Len(sFile)
-        For iTempLen = 1 To iLen
+        For iPos = 1 To iLen
             ' Only letters, digits, space, dot, underscore and brackets are kept, so the name
             ' cannot hold path separators; "my/list?" becomes "mylist".
-            Select Case Mid(sFile, iTempLen, 1)
+            Select Case Mid(sFile, iPos, 1)
                 Case " ", "."
                     'included.
                 Case "a" To "z", "A" To "Z"
@@ -41,7 +41,7 @@ Partial Public Class frmNewFile
                     GoTo NextLoop
             End Select
             'if this point is reached, then our character is included.
-            sNewFile = sNewFile & Mid(sFile, iTempLen, 1)
+            sNewFile = sNewFile & Mid(sFile, iPos, 1)
 NextLoop:
         Next
 
@@ -50,33 +50,30 @@ NextLoop:
         Me.txtFile.Text = sNewFile
 
         If Me.txtFile.Text = "" Then
-            MsgBox("Enter a file name.", 0, "Message")
+            MsgBox("Enter a file name.", MsgBoxStyle.OkOnly, "Message")
             Me.txtFile.Focus()
             Exit Sub
         End If
 
         If File.Exists(Application.StartupPath & "\" & sNewFile & ".txt") = True Then
-            MsgBox("File '" & sNewFile & "' already exists.", 0, "Message")
+            MsgBox("File '" & sNewFile & "' already exists.", MsgBoxStyle.OkOnly, "Message")
             Me.txtFile.Focus()
             Exit Sub
         End If
 
         'create empty file.
         Dim fnum As Integer
-        Dim files() As Integer
 
         Try
             fnum = FreeFile()
             ' Output mode creates the file, and closing it at once leaves it empty.
             FileOpen(fnum, Application.StartupPath & "\" & sNewFile & ".txt", OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
-            ReDim files(0)
-            files(0) = fnum
-            FileClose(files)
+            FileClose(fnum)
 
             ' If Notepad fails to start, the error message shows although the file already exists.
             System.Diagnostics.Process.Start("notepad.exe", """" & Application.StartupPath & Path.DirectorySeparatorChar & sNewFile & ".txt" & """")
         Catch
-            MsgBox("Error creating file.", 0, "Error")
+            MsgBox("Error creating file.", MsgBoxStyle.OkOnly, "Error")
         End Try
 
         Me.Close()

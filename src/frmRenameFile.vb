@@ -18,13 +18,13 @@ Partial Public Class frmRenameFile
         Dim sNewFile As String = Me.txtFile.Text.Trim
 
         If sNewFile = "" Then
-            MsgBox("Enter a file name.", 0, "Message")
+            MsgBox("Enter a file name.", MsgBoxStyle.OkOnly, "Message")
             Me.txtFile.Focus()
             Exit Sub
         End If
 
         If System.IO.File.Exists(Application.StartupPath & "\" & sNewFile & ".txt") = True Then
-            MsgBox("File '" & sNewFile & "' already exists.", 0, "Message")
+            MsgBox("File '" & sNewFile & "' already exists.", MsgBoxStyle.OkOnly, "Message")
             Me.txtFile.Focus()
             Exit Sub
         End If
