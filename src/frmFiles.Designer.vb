@@ -20,7 +20,7 @@ Partial Class frmFiles
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents btnSelect As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
-    Friend WithEvents lstFiles2 As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lstFiles As System.Windows.Forms.CheckedListBox
     Friend WithEvents btnRename As System.Windows.Forms.Button
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -34,7 +34,7 @@ Partial Class frmFiles
         Me.btnDelete = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
         Me.btnClose = New System.Windows.Forms.Button
-        Me.lstFiles2 = New System.Windows.Forms.CheckedListBox
+        Me.lstFiles = New System.Windows.Forms.CheckedListBox
         Me.btnRename = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
@@ -87,13 +87,13 @@ Partial Class frmFiles
         Me.btnClose.TabIndex = 5
         Me.btnClose.Text = "Cancel"
         '
-        'lstFiles2
+        'lstFiles
         '
-        Me.lstFiles2.Location = New System.Drawing.Point(8, 32)
-        Me.lstFiles2.Name = "lstFiles2"
-        Me.lstFiles2.Size = New System.Drawing.Size(176, 139)
-        Me.lstFiles2.Sorted = True
-        Me.lstFiles2.TabIndex = 0
+        Me.lstFiles.Location = New System.Drawing.Point(8, 32)
+        Me.lstFiles.Name = "lstFiles"
+        Me.lstFiles.Size = New System.Drawing.Size(176, 139)
+        Me.lstFiles.Sorted = True
+        Me.lstFiles.TabIndex = 0
         '
         'btnRename
         '
@@ -110,7 +110,7 @@ Partial Class frmFiles
         Me.CancelButton = Me.btnClose
         Me.ClientSize = New System.Drawing.Size(256, 208)
         Me.Controls.Add(Me.btnRename)
-        Me.Controls.Add(Me.lstFiles2)
+        Me.Controls.Add(Me.lstFiles)
         Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.btnDelete)

@@ -15,32 +15,32 @@ Public Class frmFiles
     End Sub
 
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
-        If lstFiles2.SelectedIndex = -1 Then
+        If lstFiles.SelectedIndex = -1 Then
             MsgBox("Select a file to edit.", MsgBoxStyle.OkOnly, "Message")
             Exit Sub
         End If
 
         Dim szFile As String
-        szFile = CStr(lstFiles2.SelectedItem)
+        szFile = CStr(lstFiles.SelectedItem)
 
         System.Diagnostics.Process.Start("notepad.exe", """" & Application.StartupPath & System.IO.Path.DirectorySeparatorChar & szFile & ".txt" & """")
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        If lstFiles2.SelectedIndex = -1 Then
+        If lstFiles.SelectedIndex = -1 Then
             MsgBox("Select a file to delete.", MsgBoxStyle.OkOnly, "Message")
             Exit Sub
         End If
 
         Dim szFile As String
-        szFile = CStr(lstFiles2.SelectedItem)
+        szFile = CStr(lstFiles.SelectedItem)
 
         If MsgBox("Delete '" & szFile & "'?", MsgBoxStyle.YesNo, "Question") = MsgBoxResult.Yes Then
             Try
                 System.IO.File.Delete(Application.StartupPath & "\" & szFile & ".txt")
                 ' Removed from the list only after the delete succeeds, so a failed delete leaves
                 ' it listed.
-                lstFiles2.Items.Remove(szFile)
+                lstFiles.Items.Remove(szFile)
             Catch ex As Exception
                 MsgBox("Unable to delete '" & szFile & "'.", MsgBoxStyle.OkOnly, "Error")
             End Try
@@ -66,7 +66,7 @@ Public Class frmFiles
 
         szSelectedFiles = Split(GetSetting(REGAPP, REGSECTION, "selectedfiles", gsRestrictToFile), ",")
 
-        lstFiles2.Items.Clear()
+        lstFiles.Items.Clear()
 
         Dim files(), file As String, j As Integer
         files = System.IO.Directory.GetFiles(Application.StartupPath & "\")
@@ -86,7 +86,7 @@ Public Class frmFiles
                     If LCase(Trim(szSelectedFiles(j))) = LCase(Trim(szFile)) Then bExists = True
                 Next
 
-                lstFiles2.Items.Add(szFile, bExists)
+                lstFiles.Items.Add(szFile, bExists)
 
             End If
 
@@ -94,7 +94,7 @@ Public Class frmFiles
 
     End Sub
 
-    Private Sub btnClose_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
 
@@ -102,7 +102,7 @@ Public Class frmFiles
         Dim i As Integer
         Dim szFiles As String
 
-        If lstFiles2.CheckedItems.Count = 0 Then
+        If lstFiles.CheckedItems.Count = 0 Then
             If MsgBox("No files selected.  Nothing will display.  Continue?", MsgBoxStyle.YesNo, "Question") = MsgBoxResult.No Then
                 Exit Sub
             End If
@@ -110,14 +110,14 @@ Public Class frmFiles
 
         'save selected files, make active
 
-        If lstFiles2.CheckedItems.Count = 0 Then
+        If lstFiles.CheckedItems.Count = 0 Then
             szFiles = ""
         Else
             ' CheckedItems follows list order, and the list is sorted, so names are saved
             ' alphabetically.
-            For i = 0 To lstFiles2.CheckedItems.Count - 1
+            For i = 0 To lstFiles.CheckedItems.Count - 1
                 If szFiles <> "" Then szFiles = szFiles & ","
-                szFiles = szFiles & lstFiles2.CheckedItems.Item(i)
+                szFiles = szFiles & lstFiles.CheckedItems.Item(i)
             Next
         End If
 
@@ -140,13 +140,13 @@ Public Class frmFiles
     End Sub
 
     Private Sub btnRename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRename.Click
-        If lstFiles2.SelectedIndex = -1 Then
+        If lstFiles.SelectedIndex = -1 Then
             MsgBox("Select a file to rename.", MsgBoxStyle.OkOnly, "Message")
             Exit Sub
         End If
 
         Dim szFile As String
-        szFile = CStr(lstFiles2.SelectedItem)
+        szFile = CStr(lstFiles.SelectedItem)
 
         Dim f As New frmRenameFile
         f.Filename = szFile

@@ -49,9 +49,9 @@ Public Class FileDialogTests
         Dim listed As String() = Nothing, checkedFiles As String() = Nothing
 
         Dim said = ManageFiles(Sub(f)
-                                   listed = f.lstFiles2.Items.Cast(Of String).ToArray()
-                                   checkedFiles = f.lstFiles2.CheckedItems.Cast(Of String).ToArray()
-                                   f.lstFiles2.SetItemChecked(f.lstFiles2.Items.IndexOf("Vowel Dumps"), True)
+                                   listed = f.lstFiles.Items.Cast(Of String).ToArray()
+                                   checkedFiles = f.lstFiles.CheckedItems.Cast(Of String).ToArray()
+                                   f.lstFiles.SetItemChecked(f.lstFiles.Items.IndexOf("Vowel Dumps"), True)
                                    f.btnSelect.PerformClick()
                                End Sub, Press("OK"))
 
@@ -70,9 +70,9 @@ Public Class FileDialogTests
         Dim rows As String() = Nothing
 
         Dim said = ManageFiles(Sub(f)
-                                   f.lstFiles2.SelectedItem = "Doomed"
+                                   f.lstFiles.SelectedItem = "Doomed"
                                    f.btnDelete.PerformClick()
-                                   rows = f.lstFiles2.Items.Cast(Of String).ToArray()
+                                   rows = f.lstFiles.Items.Cast(Of String).ToArray()
                                    f.btnClose.PerformClick()
                                End Sub, Press("Yes"))
 
@@ -87,7 +87,7 @@ Public Class FileDialogTests
         Dim said As List(Of String) = Nothing
         Dim args = NotepadGets(Sub() said = ManageFiles(Sub(f)
                                                             f.btnEdit.PerformClick()
-                                                            f.lstFiles2.SelectedItem = "2-Letter Words"
+                                                            f.lstFiles.SelectedItem = "2-Letter Words"
                                                             f.btnEdit.PerformClick()
                                                             f.btnClose.PerformClick()
                                                         End Sub, Press("OK")))
