@@ -102,7 +102,7 @@ Public Class frmWindow
         Dim sCommand As String
         Dim sText As String
 
-        Dim FilesObtained As String() = Split(gsSelectedFiles, ",")
+        Dim SelectedFiles As String() = Split(gsSelectedFiles, ",")
 
         '   if random, get a random index from 0 to the last element
         '
@@ -113,13 +113,13 @@ Public Class frmWindow
 
         '   get the text to be displayed
         '
-        Dim s As Object = gDataArray.Item(giCurrentElement)
+        Dim s As String = CStr(gDataArray.Item(giCurrentElement))
 
         'find location of ":" and split
-        iPosition = InStr(CStr(s), ":")
+        iPosition = InStr(s, ":")
         If iPosition > 0 Then
-            sCommand = Mid(CStr(s), 1, iPosition - 1)
-            sText = Mid(CStr(s), iPosition + 1)
+            sCommand = Mid(s, 1, iPosition - 1)
+            sText = Mid(s, iPosition + 1)
         End If
 
         '   act on command if any
@@ -134,7 +134,7 @@ Public Class frmWindow
                 ' Any other prefix is read as a number that indexes the comma-separated selected
                 ' files. For example, "1:QI" shows "QI" and puts the second selected file's name
                 ' in the title bar.
-                Text = FilesObtained(Val(sCommand))
+                Text = SelectedFiles(Val(sCommand))
 
         End Select
         ' SavedText follows every title change, so MouseLeave can restore it after the hover hint
@@ -370,12 +370,12 @@ Public Class frmWindow
 
         '   build the context menu. items will differ based on if it is licensed or not
 
-        Dim Gathered() As String
+        Dim SelectedFiles() As String
         Dim arr As ArrayList
 
         Dim f As MenuItem
         Dim i As Int32
-        Dim Bool As Boolean
+        Dim bSelected As Boolean
         Dim j As Int32
         Dim s As String
         Dim g As String
@@ -414,7 +414,7 @@ Public Class frmWindow
 
         '   get the list of selected files
         '
-        Gathered = Split(GetSetting(REGAPP, REGSECTION, "selectedfiles", gsRestrictToFile), ",")
+        SelectedFiles = Split(GetSetting(REGAPP, REGSECTION, "selectedfiles", gsRestrictToFile), ",")
 
         '   collect the text files in the program folder
         '
@@ -437,19 +437,19 @@ Public Class frmWindow
         '
         For i = 0 To arr.Count - 1
 
-            Bool = False
+            bSelected = False
             s = CStr(arr(i))
-            For j = 0 To UBound(Gathered)
+            For j = 0 To UBound(SelectedFiles)
                 ' The match ignores case and surrounding spaces, so saved names need not match the
                 ' file names exactly.
-                If LCase(Trim(Gathered(j))) = LCase(Trim(s)) Then
-                    Bool = True
+                If LCase(Trim(SelectedFiles(j))) = LCase(Trim(s)) Then
+                    bSelected = True
                 End If
             Next
 
             f = New MenuItem
             f.Text = s
-            f.Checked = Bool
+            f.Checked = bSelected
             mnuFiles.MenuItems.Add(f)
 
             AddHandler f.Click, AddressOf delegateContextMenuFileClick
